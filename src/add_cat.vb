@@ -1,0 +1,65 @@
+Imports System.Text.RegularExpressions  'Regex.Replace stringで使用
+
+''' <summary>
+''' Dialog that creates a category, or refreshes the date of one that already exists, and then
+''' closes.
+''' </summary>
+Public Class add_cat
+    Dim dbObj As New db_connect
+
+    Dim sqlStr As String
+    Dim cat_value As String
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If cat_name.Text = "" Then
+            MsgBox("カテゴリ名が空白です。")
+            cat_name.Focus()
+            Exit Sub
+        End If
+
+        ' Doubling single quotes keeps a name containing an apostrophe inside the SQL string
+        ' literal. The existence check also receives this escaped value.
+        cat_value = Regex.Replace(cat_name.Text, "'", "''")
+        sqlStr = "select * from cat_table where cat_name = '" & cat_value & "'"
+
+        ' An existing name only has cat_made_day reset to now, so entering it again never adds a
+        ' second row.
+        If dbObj.is_exist_row(cat_value, "cat") Then
+            sqlStr = "update cat_table set cat_made_day = now() where cat_name = '" & cat_value & "'"
+        Else
+            sqlStr = "insert into cat_table(cat_name,cat_made_day)values('" & cat_value & "',now())"
+        End If
+        dbObj.execSql(sqlStr)
+        Me.Close()
+    End Sub
+
+    Private Sub cat_name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cat_name.KeyPress
+
+        ' Enter (character 13) runs the same steps as the create button.
+        If e.KeyChar = Chr(13) Then
+
+            If cat_name.Text = "" Then
+                MsgBox("カテゴリ名が空白です。")
+                cat_name.Focus()
+                Exit Sub
+            End If
+
+            cat_value = Regex.Replace(cat_name.Text, "'", "''")
+            sqlStr = "select * from cat_table where cat_name = '" & cat_value & "'"
+
+            If dbObj.is_exist_row(cat_value, "cat") Then
+                sqlStr = "update cat_table set cat_made_day = now() where cat_name = '" & cat_value & "'"
+            Else
+                sqlStr = "insert into cat_table(cat_name,cat_made_day)values('" & cat_value & "',now())"
+            End If
+            dbObj.execSql(sqlStr)
+            Me.Close()
+
+        End If
+
+    End Sub
+End Class
