@@ -169,6 +169,22 @@ Public Class main_form
     Dim rowIndexOfItemUnderMouseToDrop As Integer
     Dim listRowIndexSelect As New List(Of Integer)
 
+    '現在進行中グリッドのマウスダウンイベント　押された行とドラッグ開始までの範囲を覚える
+    Private Sub task_active_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me.rowIndexFromMouseDown = CType(sender, DataGridView).HitTest(e.X, e.Y).RowIndex
+        If (Me.rowIndexFromMouseDown <> -1) Then
+            Dim dragSize As Size = SystemInformation.DragSize
+            Me.dragBoxFromMouseDown = New Rectangle(New Point(e.X - dragSize.Width \ 2, e.Y - dragSize.Height \ 2), dragSize)
+        Else
+            Me.dragBoxFromMouseDown = Rectangle.Empty
+        End If
+    End Sub
+
+    '期限切れグリッドのマウスダウンイベント
+    Private Sub task_over_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        task_active_MouseDown(sender, e)
+    End Sub
+
     '現在進行中グリッドのマウスムーブイベント
     Private Sub task_active_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles task_active.MouseMove
         If ((e.Button And MouseButtons.Left) = MouseButtons.Left) Then
