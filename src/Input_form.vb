@@ -36,7 +36,7 @@ Public Class Input_form
         task_category = Regex.Replace(input_category.Text, "'", "''")
         sqlStr = "select cat_id from cat_table where cat_name = '" & task_category & "'"
 
-        sqlStr = "insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values('" & task_name & " ','" & task_category & "','" & task_primary & "','" & task_start_day & "','" & task_end_day & "','" & task_comment & "',true)"
+        sqlStr = "insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values('" & task_name & "','" & task_category & "','" & task_primary & "','" & task_start_day & "','" & task_end_day & "','" & task_comment & "',true)"
         ' The task row is inserted first, even with an empty name; the history updates below do
         ' not affect it.
         dbObj.execSql(sqlStr)
@@ -163,14 +163,7 @@ Public Class Input_form
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim addcatObj As New add_cat
-        addcatObj.ShowDialog()
-        ' Reloaded after add_cat closes, newest first, so index 0 picks the most recently made
-        ' category.
-        input_category.Items.Clear()
-        sqlStr = "select cat_name from cat_table order by cat_made_day desc"
-        sb.set_combo_box(sqlStr, input_category)
-        input_category.SelectedIndex = 0
+        add_cat.add_and_select(input_category)
 
     End Sub
 
@@ -189,7 +182,7 @@ Public Class Input_form
             task_category = Regex.Replace(input_category.Text, "'", "''")
             sqlStr = "select cat_id from cat_table where cat_name = '" & task_category & "'"
 
-            sqlStr = "insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values('" & task_name & " ','" & task_category & "','" & task_primary & "','" & task_start_day & "','" & task_end_day & "','" & task_comment & "',true)"
+            sqlStr = "insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values('" & task_name & "','" & task_category & "','" & task_primary & "','" & task_start_day & "','" & task_end_day & "','" & task_comment & "',true)"
             dbObj.execSql(sqlStr)
             If Not task_name = "" Then
                 If Not dbObj.is_exist_row(task_name, "task") Then

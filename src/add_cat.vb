@@ -6,9 +6,22 @@ Imports System.Text.RegularExpressions  'Regex.Replace stringで使用
 ''' </summary>
 Public Class add_cat
     Dim dbObj As New db_connect
+    Dim sb As New set_combo
 
     Dim sqlStr As String
     Dim cat_value As String
+
+    ''' <summary>
+    ''' Shows this dialog, then reloads the target category list newest first, so index 0 picks the
+    ''' most recently made category.
+    ''' </summary>
+    Public Shared Sub add_and_select(ByVal target_combo As ComboBox)
+        Dim addcatObj As New add_cat
+        addcatObj.ShowDialog()
+        target_combo.Items.Clear()
+        addcatObj.sb.set_combo_box("select cat_name from cat_table order by cat_made_day desc", target_combo)
+        target_combo.SelectedIndex = 0
+    End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()

@@ -28,6 +28,11 @@ Public Class edit_form
         Me.Close()
     End Sub
 
+    ' カテゴリ作成ボタンを押した時の処理
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        add_cat.add_and_select(input_category)
+    End Sub
+
     ' 修正ボタンを押した時の処理
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
@@ -104,7 +109,7 @@ Public Class edit_form
             End If
             dbObj.execSql(sqlStr)
 
-            If Not dbObj.is_exist_row(task_comment, "cat") Then
+            If Not dbObj.is_exist_row(task_comment, "com") Then
                 sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values('" + task_comment + "',now())"
             Else
                 sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = '" + task_comment + "'"

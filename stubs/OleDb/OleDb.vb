@@ -77,13 +77,13 @@ Namespace OleDb
     ''' <summary>
     ''' Jet's dialect as the program writes it, turned into SQLite's. Dates are stored as
     ''' "yyyy-MM-dd HH:mm:ss" in columns declared datetime, so that comparing and ordering them as
-    ''' text is right and they read back as Date.
+    ''' text is right and they read back as Date. A bit (Yes/No) column is never null, as in Jet.
     ''' </summary>
     Friend Module Jet
 
         Private ReadOnly insert As New Regex("^\s*insert\s+into\s+\w+\s*\(([^)]*)\)\s*values\s*\((.*)\)\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         Private ReadOnly value As New Regex("'(?:[^']|'')*'|[^,'\s][^,]*")
-        Private ReadOnly token As New Regex("(\w+_day\s*=\s*)'((?:[^']|'')*)'|'(?:[^']|'')*'|#([^#]*)#|\bselect\s+top\s+(\d+)\b|\bnow\(\)|\b(?:true|yes|false|no|counter|string)\b", RegexOptions.IgnoreCase)
+        Private ReadOnly token As New Regex("(\w+_day\s*=\s*)'((?:[^']|'')*)'|'(?:[^']|'')*'|#([^#]*)#|\bselect\s+top\s+(\d+)\b|\bnow\(\)|\b(?:true|yes|false|no|counter|string|bit)\b", RegexOptions.IgnoreCase)
 
         Function ToSqlite(ByVal sql As String, ByVal connection As OleDbConnection) As SqliteCommand
             Dim command As New SqliteCommand(connection.sqlite)
@@ -119,6 +119,7 @@ Namespace OleDb
                         Case "false", "no" : Return "0"
                         Case "counter" : Return "integer"
                         Case "string" : Return "text"
+                        Case "bit" : Return "bit not null default 0"
                     End Select
                     Return t.Value
                 End Function)
