@@ -11,7 +11,7 @@ cd "$work"
 [ -f data/schedule.mdb ] || sqlite3 data/schedule.mdb ".read $here/src/schedule.sql"
 [ -f latest_version.txt ] || echo "2.0.0.0," > latest_version.txt
 . "$here/display.sh"
-trap 'kill $pids 2>/dev/null' EXIT
+trap 'kill $pids 2>/dev/null || true' EXIT
 port=${ELROVO_VERSION_PORT:-18766}
 mono "$here/stubs/version_server/bin/Debug/net48/version_server.exe" "$port" "$work/latest_version.txt" &
 pids="$pids $!"

@@ -26,4 +26,15 @@ Public Class StartTests
         Assert.Equal({"パスワードが違います"}, UI.Messages)
     End Sub
 
+    <Fact>
+    Public Sub CancelAtThePasswordClosesEveryForm()
+        UI.Answer(Sub(f) CType(f, password_input).Button2.PerformClick())
+        UI.Run(Sub()
+                   Dim other As New version_form
+                   other.Show()
+                   Call New password_input().ShowDialog()
+                   Assert.True(other.IsDisposed)
+               End Sub)
+    End Sub
+
 End Class

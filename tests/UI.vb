@@ -31,13 +31,17 @@ Public Class UI
         thread.Start()
     End Sub
 
-    ''' <summary>A new database from the schema, no dialogs pending, and the given latest version.</summary>
+    ''' <summary>A new database from the schema, the dialogs of the last test disposed and none pending, and the given latest version.</summary>
     Public Shared Sub Reset(Optional ByVal latest As String = "2.0.0.0")
         File.Delete("data/schedule.mdb")
-        Dim sqlite As New ProcessStartInfo("sqlite3", "data/schedule.mdb "".read " & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schedule.sql") & """")
+        Dim sqlite As New ProcessStartInfo("sqlite3", "data/schedule.mdb "".read " & Path.Combine(Path.GetDirectoryName(GetType(UI).Assembly.Location), "schedule.sql") & """")
         sqlite.UseShellExecute = False
         Process.Start(sqlite).WaitForExit()
         File.WriteAllText(LatestVersionFile, latest & ",", System.Text.Encoding.GetEncoding("Shift_JIS"))
+        For Each f As Form In seen
+            f.Dispose()
+        Next
+        seen.Clear()
         answers.Clear()
         Unexpected.Clear()
         Messages.Clear()
