@@ -15,4 +15,4 @@ trap 'kill $pids 2>/dev/null || true' EXIT
 port=${ELROVO_VERSION_PORT:-18766}
 mono "$here/stubs/version_server/bin/Debug/net48/version_server.exe" "$port" "$work/latest_version.txt" &
 pids="$pids $!"
-http_proxy=http://127.0.0.1:$port MONO_IOMAP=all mono "$here/src/bin/Debug/net48/elrovo.exe"
+http_proxy=http://127.0.0.1:$port MONO_IOMAP=all FONTCONFIG_FILE=$here/fonts.conf mono "$here/src/bin/Debug/net48/elrovo.exe"

@@ -5,7 +5,7 @@ cd "$(dirname "$0")"
 dotnet build tests/elrovo.Tests.vbproj -nologo -v q
 . ./display.sh
 trap 'kill $pids 2>/dev/null || true' EXIT
-export http_proxy=http://127.0.0.1:${ELROVO_VERSION_PORT:-18765} MONO_IOMAP=all
+export http_proxy=http://127.0.0.1:${ELROVO_VERSION_PORT:-18765} MONO_IOMAP=all FONTCONFIG_FILE=$PWD/fonts.conf
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48)
 rm -f tests/bin/results.xml
 set +e
