@@ -24,39 +24,38 @@ Public Class Input_form
     End Sub
     Private Sub bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles add_task_bt.Click
         add_task_bt.Enabled = False
-        ' Single quotes are doubled so the text can sit inside a quoted SQL literal, e.g. O'Neil
-        ' becomes O''Neil.
-        task_name = Regex.Replace(input_name.Text, "'", "''")
+        ' The typed text goes into the SQL as parameters, so O'Neil is stored as typed.
+        task_name = input_name.Text
         ' input_primary is a drop-down list and refresh_combo selects index 0, so an item must be
         ' selected here or ToString is called on Nothing.
-        task_primary = Regex.Replace(input_primary.SelectedItem.ToString, "'", "''")
+        task_primary = input_primary.SelectedItem.ToString
         task_start_day = input_start_day.Value
         task_end_day = input_end_day.Value
-        task_comment = Regex.Replace(input_comment.Text, "'", "''")
-        task_category = Regex.Replace(input_category.Text, "'", "''")
+        task_comment = input_comment.Text
+        task_category = input_category.Text
         sqlStr = "select cat_id from cat_table where cat_name = '" & task_category & "'"
 
-        sqlStr = "insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values('" & task_name & "','" & task_category & "','" & task_primary & "','" & task_start_day & "','" & task_end_day & "','" & task_comment & "',true)"
+        sqlStr = "insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values(?,?,?,'" & task_start_day & "','" & task_end_day & "',?,true)"
         ' The task row is inserted first, even with an empty name; the history updates below do
         ' not affect it.
-        dbObj.execSql(sqlStr)
+        dbObj.execSql(sqlStr, task_name, task_category, task_primary, task_comment)
         If Not task_name = "" Then
             ' History rows are unique per name: an existing name only gets its date reset to now,
             ' so it sorts first in refresh_combo.
             If Not dbObj.is_exist_row(task_name, "task") Then
-                sqlStr = "insert into task_history_table(task_name,task_made_day)values('" & task_name & "',now())"
+                sqlStr = "insert into task_history_table(task_name,task_made_day)values(?,now())"
             Else
-                sqlStr = "update task_history_table set task_made_day = now() where task_name = '" & task_name & "'"
+                sqlStr = "update task_history_table set task_made_day = now() where task_name = ?"
             End If
-            dbObj.execSql(sqlStr)
+            dbObj.execSql(sqlStr, task_name)
         End If
         If Not task_comment = "" Then
             If Not dbObj.is_exist_row(task_comment, "com") Then
-                sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values('" & task_comment & "',now())"
+                sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values(?,now())"
             Else
-                sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = '" & task_comment & "'"
+                sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = ?"
             End If
-            dbObj.execSql(sqlStr)
+            dbObj.execSql(sqlStr, task_comment)
         End If
         ' An end time equal to or later than now goes to the active grid, anything earlier to the
         ' overdue grid; e.g. end 10:00 at 09:59 is active.
@@ -174,31 +173,31 @@ Public Class Input_form
     Private Sub input_name_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles input_name.KeyPress, input_comment.KeyPress
         If e.KeyChar = ControlChars.Cr Then
             add_task_bt.Enabled = False
-            task_name = Regex.Replace(input_name.Text, "'", "''")
-            task_primary = Regex.Replace(input_primary.SelectedItem.ToString, "'", "''")
+            task_name = input_name.Text
+            task_primary = input_primary.SelectedItem.ToString
             task_start_day = input_start_day.Value
             task_end_day = input_end_day.Value
-            task_comment = Regex.Replace(input_comment.Text, "'", "''")
-            task_category = Regex.Replace(input_category.Text, "'", "''")
+            task_comment = input_comment.Text
+            task_category = input_category.Text
             sqlStr = "select cat_id from cat_table where cat_name = '" & task_category & "'"
 
-            sqlStr = "insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values('" & task_name & "','" & task_category & "','" & task_primary & "','" & task_start_day & "','" & task_end_day & "','" & task_comment & "',true)"
-            dbObj.execSql(sqlStr)
+            sqlStr = "insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values(?,?,?,'" & task_start_day & "','" & task_end_day & "',?,true)"
+            dbObj.execSql(sqlStr, task_name, task_category, task_primary, task_comment)
             If Not task_name = "" Then
                 If Not dbObj.is_exist_row(task_name, "task") Then
-                    sqlStr = "insert into task_history_table(task_name,task_made_day)values('" & task_name & "',now())"
+                    sqlStr = "insert into task_history_table(task_name,task_made_day)values(?,now())"
                 Else
-                    sqlStr = "update task_history_table set task_made_day = now() where task_name = '" & task_name & "'"
+                    sqlStr = "update task_history_table set task_made_day = now() where task_name = ?"
                 End If
-                dbObj.execSql(sqlStr)
+                dbObj.execSql(sqlStr, task_name)
             End If
             If Not task_comment = "" Then
                 If Not dbObj.is_exist_row(task_comment, "com") Then
-                    sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values('" & task_comment & "',now())"
+                    sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values(?,now())"
                 Else
-                    sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = '" & task_comment & "'"
+                    sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = ?"
                 End If
-                dbObj.execSql(sqlStr)
+                dbObj.execSql(sqlStr, task_comment)
             End If
             If Date.Compare(task_end_day, Date.Now) >= 0 Then
                 dg_s.refresh_active_grid(main_form.task_active)

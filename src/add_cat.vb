@@ -35,13 +35,13 @@ Public Class add_cat
         End If
 
         ' Doubling single quotes keeps a name containing an apostrophe inside the SQL string
-        ' literal. The existence check also receives this escaped value.
+        ' literal. The existence check takes the name as typed.
         cat_value = Regex.Replace(cat_name.Text, "'", "''")
         sqlStr = "select * from cat_table where cat_name = '" & cat_value & "'"
 
         ' An existing name only has cat_made_day reset to now, so entering it again never adds a
         ' second row.
-        If dbObj.is_exist_row(cat_value, "cat") Then
+        If dbObj.is_exist_row(cat_name.Text, "cat") Then
             sqlStr = "update cat_table set cat_made_day = now() where cat_name = '" & cat_value & "'"
         Else
             sqlStr = "insert into cat_table(cat_name,cat_made_day)values('" & cat_value & "',now())"
@@ -64,7 +64,7 @@ Public Class add_cat
             cat_value = Regex.Replace(cat_name.Text, "'", "''")
             sqlStr = "select * from cat_table where cat_name = '" & cat_value & "'"
 
-            If dbObj.is_exist_row(cat_value, "cat") Then
+            If dbObj.is_exist_row(cat_name.Text, "cat") Then
                 sqlStr = "update cat_table set cat_made_day = now() where cat_name = '" & cat_value & "'"
             Else
                 sqlStr = "insert into cat_table(cat_name,cat_made_day)values('" & cat_value & "',now())"

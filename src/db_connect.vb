@@ -21,15 +21,21 @@ Public Class db_connect
 
     ''' <summary>
     ''' Each call opens and closes the shared connection, so cn must be closed on entry or Open
-    ''' throws.
+    ''' throws. values fill the statement's ? placeholders in order.
     ''' </summary>
-    Sub execSql(ByVal sqlStr As String)
+    Sub execSql(ByVal sqlStr As String, ByVal ParamArray values() As Object)
         commandCn = cn.CreateCommand()
         commandCn.CommandText = sqlStr
+        For Each value As Object In values
+            commandCn.Parameters.AddWithValue("?", value)
+        Next
 
         cn.Open()
-        commandCn.ExecuteNonQuery()
-        cn.Close()
+        Try
+            commandCn.ExecuteNonQuery()
+        Finally
+            cn.Close()
+        End Try
         commandCn.Dispose()
 
     End Sub
@@ -90,21 +96,22 @@ Public Class db_connect
     End Sub
 
     ''' <summary>
-    ''' Any target_table other than "task" or "cat" queries comment_history_table. target_name goes
-    ''' into the SQL as is, so its quotes must already be doubled.
+    ''' Any target_table other than "task" or "cat" queries comment_history_table. target_name is
+    ''' given as a parameter, so it is the text as typed.
     ''' </summary>
     Function is_exist_row(ByVal target_name As String, ByVal target_table As String) As Boolean
         Dim row_count As Integer = 0
 
         If target_table = "task" Then
-            sqlStr = "select * from task_history_table where task_name = '" & target_name & "'"
+            sqlStr = "select * from task_history_table where task_name = ?"
         ElseIf target_table = "cat" Then
-            sqlStr = "select * from cat_table where cat_name = '" & target_name & "'"
+            sqlStr = "select * from cat_table where cat_name = ?"
         Else
-            sqlStr = "select * from comment_history_table where comment_value = '" & target_name & "'"
+            sqlStr = "select * from comment_history_table where comment_value = ?"
         End If
         commandCn = cn.CreateCommand()
         commandCn.CommandText = sqlStr
+        commandCn.Parameters.AddWithValue("?", target_name)
 
         cn.Open()
         ' When no row matches, ExecuteScalar gives Nothing, which converts to 0, so the result is

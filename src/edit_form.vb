@@ -39,36 +39,36 @@ Public Class edit_form
         Button1.Enabled = False
 
         ' 各コントロールに格納された値を変数に格納
-        task_name = Regex.Replace(input_name.Text, "'", "''")
-        task_primary = Regex.Replace(input_primary.SelectedItem.ToString(), "'", "''")
+        task_name = input_name.Text
+        task_primary = input_primary.SelectedItem.ToString()
         task_start_day = input_start_day.Value
         task_end_day = input_end_day.Value
-        task_comment = Regex.Replace(input_comment.Text, "'", "''")
-        task_cat = Regex.Replace(input_category.Text, "'", "''")
+        task_comment = input_comment.Text
+        task_cat = input_category.Text
         If task_status_go.Checked Then
             task_is_active = True
         Else
             task_is_active = False
         End If
 
-        sqlStr = "update task_table set task_name ='" & task_name & "',task_cat = '" & task_cat & "',task_start_day = '" & task_start_day & "',task_end_day = '" & task_end_day & "',task_primary = '" & task_primary & "',task_comment = '" & task_comment & "',task_is_active = " & task_is_active & " where task_id = " & target_id
-        dbObj.execSql(sqlStr)
+        sqlStr = "update task_table set task_name = ?,task_cat = ?,task_start_day = '" & task_start_day & "',task_end_day = '" & task_end_day & "',task_primary = ?,task_comment = ?,task_is_active = " & task_is_active & " where task_id = " & target_id
+        dbObj.execSql(sqlStr, task_name, task_cat, task_primary, task_comment)
 
         If Not task_name = "" Then
             If Not dbObj.is_exist_row(task_name, "task") Then
-                sqlStr = "insert into task_history_table(task_name,task_made_day)values('" + task_name + "',now())"
+                sqlStr = "insert into task_history_table(task_name,task_made_day)values(?,now())"
             Else
-                sqlStr = "update task_history_table set task_made_day = now() where task_name = '" + task_name + "'"
+                sqlStr = "update task_history_table set task_made_day = now() where task_name = ?"
             End If
-            dbObj.execSql(sqlStr)
+            dbObj.execSql(sqlStr, task_name)
         End If
         If Not task_comment = "" Then
             If Not dbObj.is_exist_row(task_comment, "com") Then
-                sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values('" + task_comment + "',now())"
+                sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values(?,now())"
             Else
-                sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = '" + task_comment + "'"
+                sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = ?"
             End If
-            dbObj.execSql(sqlStr)
+            dbObj.execSql(sqlStr, task_comment)
         End If
 
         ' 値を更新したタスクに該当する一覧を再描画し、
@@ -84,12 +84,12 @@ Public Class edit_form
             Button1.Enabled = False
 
             ' 各コントロールに格納された値を変数に格納
-            task_name = Regex.Replace(input_name.Text, "'", "''")
-            task_primary = Regex.Replace(input_primary.SelectedItem.ToString(), "'", "''")
+            task_name = input_name.Text
+            task_primary = input_primary.SelectedItem.ToString()
             task_start_day = input_start_day.Value
             task_end_day = input_end_day.Value
-            task_comment = Regex.Replace(input_comment.Text, "'", "''")
-            task_cat = Regex.Replace(input_category.Text, "'", "''")
+            task_comment = input_comment.Text
+            task_cat = input_category.Text
             If task_status_go.Checked Then
                 task_is_active = True
             Else
@@ -98,23 +98,27 @@ Public Class edit_form
 
             ' 該当タスクを探し、
             ' 各コントロールに表示されている値で更新する
-            sqlStr = "update task_table set task_name ='" & task_name & "',task_cat = '" & task_cat & "',task_start_day = '" & task_start_day & "',task_end_day = '" & task_end_day & "',task_primary = '" & task_primary & "',task_comment = '" & task_comment & "',task_is_active = " & task_is_active & " where task_id = " & target_id
-            dbObj.execSql(sqlStr)
+            sqlStr = "update task_table set task_name = ?,task_cat = ?,task_start_day = '" & task_start_day & "',task_end_day = '" & task_end_day & "',task_primary = ?,task_comment = ?,task_is_active = " & task_is_active & " where task_id = " & target_id
+            dbObj.execSql(sqlStr, task_name, task_cat, task_primary, task_comment)
 
             ' 各種履歴を残す
-            If Not dbObj.is_exist_row(task_name, "task") Then
-                sqlStr = "insert into task_history_table(task_name,task_made_day)values('" + task_name + "',now())"
-            Else
-                sqlStr = "update task_history_table set task_made_day = now() where task_name = '" + task_name + "'"
+            If Not task_name = "" Then
+                If Not dbObj.is_exist_row(task_name, "task") Then
+                    sqlStr = "insert into task_history_table(task_name,task_made_day)values(?,now())"
+                Else
+                    sqlStr = "update task_history_table set task_made_day = now() where task_name = ?"
+                End If
+                dbObj.execSql(sqlStr, task_name)
             End If
-            dbObj.execSql(sqlStr)
 
-            If Not dbObj.is_exist_row(task_comment, "com") Then
-                sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values('" + task_comment + "',now())"
-            Else
-                sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = '" + task_comment + "'"
+            If Not task_comment = "" Then
+                If Not dbObj.is_exist_row(task_comment, "com") Then
+                    sqlStr = "insert into comment_history_table(comment_value,comment_made_day)values(?,now())"
+                Else
+                    sqlStr = "update comment_history_table set comment_made_day = now() where comment_value = ?"
+                End If
+                dbObj.execSql(sqlStr, task_comment)
             End If
-            dbObj.execSql(sqlStr)
 
             ' 値を更新したタスクに該当する一覧を再描画し、
             ' 編集したタスクの行をに移動・選択状態にする
@@ -152,6 +156,7 @@ Public Class edit_form
             ' 終了日が現在日時より後であればタスク状態は「実行中」で更新
             If task_end_day >= DateTime.Now Then
                 dg_s.refresh_active_grid(main_form.task_active)
+                dg_s.refresh_over_grid(main_form.task_over)
 
                 query = "select max(task_id) from task_table "
 
@@ -167,6 +172,7 @@ Public Class edit_form
             ' 終了日が現在日時より前であれば期限切れの一覧を更新
             Else
                 dg_s.refresh_over_grid(main_form.task_over)
+                dg_s.refresh_active_grid(main_form.task_active)
 
                 query = "select max(task_id) from task_table "
 
@@ -188,10 +194,12 @@ Public Class edit_form
             If task_end_day >= DateTime.Now Then
                 dg_s.refresh_active_grid(main_form.task_active)
                 main_form.task_active.ClearSelection()
+                dg_s.refresh_over_grid(main_form.task_over)
 
             Else
                 dg_s.refresh_over_grid(main_form.task_over)
                 main_form.task_over.ClearSelection()
+                dg_s.refresh_active_grid(main_form.task_active)
 
             End If
             dg_s.refresh_finish_grid(main_form.task_finish)

@@ -528,6 +528,7 @@ Public Class main_form
             task_finish_context.Enabled = False
             'タスクを複数選択している場合
         ElseIf (task_finish.SelectedRows.Count > 1) Then
+            task_finish_context.Enabled = True
             task_finish_context.Items(0).Enabled = False
         Else    '通常の場合
             task_finish_context.Enabled = True
@@ -602,10 +603,10 @@ Public Class main_form
             ' Single quotes are doubled so the category can sit inside a quoted SQL string
             ' literal.
             cat = search_cat.SelectedItem.ToString.Replace("'", "''")
-            ' The combined filter uses the picker values with whatever time of day they carry. The
-            ' range-only branch below widens them to 00:00:01 and 23:59:59 instead.
-            dt_start = CDate(search_start_day.Value)
-            dt_end = CDate(search_end_day.Value)
+            ' As in the range-only branch below, the range runs from 00:00:01 on the first day to
+            ' 23:59:59 on the last.
+            dt_start = CDate(Format(search_start_day.Value, "yyyy/MM/dd 00:00:01"))
+            dt_end = CDate(Format(search_end_day.Value, "yyyy/MM/dd 23:59:59"))
 
             ' The start must be on or after the range start and the end on or before the range
             ' end. A task is found only if it lies completely inside the range.
@@ -835,6 +836,7 @@ Public Class main_form
         If (task_search.SelectedRows.Count = 0) Then
             task_search_context.Enabled = False
         ElseIf (task_search.SelectedRows.Count > 1) Then
+            task_search_context.Enabled = True
             task_search_context.Items(0).Enabled = False
         Else
             task_search_context.Enabled = True
@@ -1131,9 +1133,6 @@ Public Class main_form
                 ' 登録されているプロダクトバージョンを取得します
                 Dim product_ver As New Version(System.Windows.Forms.Application.ProductVersion)
 
-                Dim st As String() = Split(product_ver.ToString(), ".")
-
-                Dim c_ver As Integer = System.Convert.ToInt32(st(0) & st(1) & st(2) & st(3))
                 Dim current_ver As String = product_ver.ToString
 
                 Dim wc As New System.Net.WebClient
@@ -1163,16 +1162,14 @@ Public Class main_form
                 ' The parser is closed so that the file can be replaced by the next download.
                 parser.Close()
 
-                Dim arr_temp As String()
-                arr_temp = Split(v_str(0), ".")
-                Dim latest_version As Integer = System.Convert.ToInt32(arr_temp(0) & arr_temp(1) & arr_temp(2) & arr_temp(3))
+                Dim latest_version As New Version(v_str(0))
                 Dim new_ver As String = v_str(0)
 
                 Dim version_check_form As New version_check
 
                 ' At startup the dialog appears only when a newer version is found. An up-to-date
                 ' install shows nothing here, unlike the menu command.
-                If (c_ver < latest_version) Then
+                If (product_ver < latest_version) Then
                     version_check_form.lb_message.Text = "シンプルなスケジュール帳（仮）の最新バージョンが公開されています。" + vbCrLf + vbCrLf + _
                                                          "Version: " & current_ver & " → Version: " & new_ver & vbCrLf + vbCrLf + _
                                                          "最新バージョンの取得をしますか？"
@@ -1195,9 +1192,6 @@ Public Class main_form
             ' 登録されているプロダクトバージョンを取得します
             Dim product_ver As New Version(System.Windows.Forms.Application.ProductVersion)
 
-            Dim st As String() = Split(product_ver.ToString(), ".")
-
-            Dim c_ver As Integer = System.Convert.ToInt32(st(0) & st(1) & st(2) & st(3))
             Dim current_ver As String = product_ver.ToString
 
             Dim wc As New System.Net.WebClient
@@ -1221,14 +1215,12 @@ Public Class main_form
             v_str = parser.ReadFields()
             parser.Close()
 
-            Dim arr_tmp As String()
-            arr_tmp = Split(v_str(0), ".")
-            Dim latest_version As Integer = System.Convert.ToInt32(arr_tmp(0) & arr_tmp(1) & arr_tmp(2) & arr_tmp(3))
+            Dim latest_version As New Version(v_str(0))
             Dim new_ver As String = v_str(0)
 
             Dim version_check_form As New version_check
 
-            If (c_ver < latest_version) Then
+            If (product_ver < latest_version) Then
 
                 version_check_form.lb_message.Text = "シンプルなスケジュール帳（仮）の最新バージョンが公開されています。" + vbCrLf + vbCrLf + _
                                                      "Version: " & current_ver & " → Version: " & new_ver & vbCrLf + vbCrLf + _

@@ -20,7 +20,7 @@ Public Class option_fom
         cat_value = Regex.Replace(cat_name.Text, "'", "''")
         'DBにすでに存在するか確認'
         sqlStr = "select * from cat_table where cat_name = '" & cat_value & "'"
-        If dbObj.is_exist_row(cat_value, "cat") = True Then
+        If dbObj.is_exist_row(cat_name.Text, "cat") = True Then
             'すでに存在したら、作成日だけを更新'
             sqlStr = "update cat_table set cat_made_day = now() " & _
                      "where cat_name = '" & cat_value & "'"

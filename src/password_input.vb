@@ -16,9 +16,8 @@ Public Class password_input
         Dim correct_pass As String
         Dim input_pass As String
 
-        ' Single quotes are doubled before the comparison, so a stored password containing a quote
-        ' only matches if it is stored in the same doubled form.
-        input_pass = Regex.Replace(pass_text.Text, "'", "''")
+        ' The options page stores the password as typed, so it is compared as typed.
+        input_pass = pass_text.Text
 
         sqlStr = "select password_text from option_table where id = 1"
 

@@ -19,7 +19,7 @@ Public Class SearchTests
     Public Sub SearchByStateCategoryAndPeriod()
         AddTask("来週", Today.AddDays(7), Today.AddDays(8), category:="仕事")
         AddTask("今日", Today, Today.AddDays(1).AddSeconds(-1))
-        AddTask("期限切れ", Today.AddDays(-3), Today.AddDays(-2), category:="仕事")
+        AddTask("期限切れ", Today.AddDays(-3).AddHours(9), Today.AddDays(-2).AddHours(18), category:="仕事")
         AddTask("完了", Today.AddDays(-5), Today.AddDays(-4), False, "仕事")
         db.execSql("insert into cat_table(cat_name,cat_made_day)values('仕事',now())")
         UI.Run(Sub()
@@ -31,6 +31,7 @@ Public Class SearchTests
                    Assert.Equal({"完了", "期限切れ", "来週"}, Search(form, form.search_rd_all, "仕事", Nothing, Nothing))
                    Assert.Equal({"完了", "期限切れ", "今日"}, Search(form, form.search_rd_all, Nothing, Today.AddDays(-6), Today.AddDays(1)))
                    Assert.Equal({"完了", "期限切れ"}, Search(form, form.search_rd_all, "仕事", Today.AddDays(-6), Today.AddDays(1)))
+                   Assert.Equal({"期限切れ"}, Search(form, form.search_rd_all, "仕事", Today.AddDays(-3).AddHours(12), Today.AddDays(-2).AddHours(12)))
 
                    Search(form, form.search_rd_all, Nothing, Nothing, Nothing)
                    Dim rows As DataGridViewRowCollection = form.task_search.Rows
@@ -50,8 +51,11 @@ Public Class SearchTests
         UI.Run(Sub()
                    Dim form As main_form = Main()
                    Search(form, form.search_rd_active, Nothing, Nothing, Nothing)
+                   UI.Raise(form.task_search_context, "OnOpening", New System.ComponentModel.CancelEventArgs())
                    form.task_search.Rows(0).Selected = True
                    form.task_search.Rows(1).Selected = True
+                   UI.Raise(form.task_search_context, "OnOpening", New System.ComponentModel.CancelEventArgs())
+                   Assert.True(form.task_search_context.Enabled)
                    form.完了ToolStripMenuItem1.PerformClick()
                    Assert.Equal({"一", "二", "三"}, Names(form.task_search))
                    form.task_search.Rows(0).Selected = True

@@ -14,12 +14,12 @@ Public Class StartTests
 
     <Fact>
     Public Sub PasswordIsAskedUntilItIsRight()
-        db.execSql("update option_table set is_password = yes, password_text = 'pw' where id = 1")
+        db.execSql("update option_table set is_password = yes, password_text = 'it''s' where id = 1")
         UI.Answer(Sub(f)
                       Dim input As password_input = CType(f, password_input)
                       input.pass_text.Text = "xx"
                       input.Button1.PerformClick()
-                      input.pass_text.Text = "pw"
+                      input.pass_text.Text = "it's"
                       input.Button1.PerformClick()
                   End Sub, UI.Ok)
         UI.Run(Sub() Assert.True(Main().Visible))

@@ -70,6 +70,11 @@ Public Class TaskTests
         UI.Answer(Sub(f)
                       Dim edit As edit_form = CType(f, edit_form)
                       shown = edit.input_name.Text
+                      edit.input_end_day.Value = Today.AddDays(-1)
+                      edit.Button1.PerformClick()
+                  End Sub,
+                  Sub(f)
+                      Dim edit As edit_form = CType(f, edit_form)
                       edit.input_name.Text = "作業済み"
                       edit.task_status_finish.Checked = True
                       edit.Button1.PerformClick()
@@ -79,6 +84,9 @@ Public Class TaskTests
                    form.task_active.Rows(0).Selected = True
                    form.編集ToolStripMenuItem.PerformClick()
                    Assert.Empty(Names(form.task_active))
+                   Assert.Equal({"作業"}, Selected(form.task_over))
+                   form.編集ToolStripMenuItem1.PerformClick()
+                   Assert.Empty(Names(form.task_over))
                    Assert.Equal({"作業済み"}, Selected(form.task_finish))
                End Sub)
         Assert.Equal("作業", shown)
@@ -147,8 +155,13 @@ Public Class TaskTests
                    form.task_active.Rows(0).Selected = True
                    form.削除ToolStripMenuItem.PerformClick()
                    Assert.Equal({"残す"}, Names(form.task_active))
+                   form.task_finish.ClearSelection()
+                   UI.Raise(form.task_finish_context, "OnOpening", New System.ComponentModel.CancelEventArgs())
                    form.task_finish.Rows(0).Selected = True
                    form.task_finish.Rows(2).Selected = True
+                   UI.Raise(form.task_finish_context, "OnOpening", New System.ComponentModel.CancelEventArgs())
+                   Assert.True(form.task_finish_context.Enabled)
+                   Assert.False(form.task_finish_context.Items(0).Enabled)
                    form.削除ToolStripMenuItem2.PerformClick()
                    Assert.Equal({"完了2"}, Names(form.task_finish))
                End Sub)

@@ -27,12 +27,14 @@ Public Class VersionTests
                                             check.is_update_check.Checked = False
                                             check.b1.PerformClick()
                                         End Sub
-        UI.Answer(answer, answer, UI.Ok)
+        UI.Answer(answer, answer, answer, UI.Ok)
         UI.Run(Sub()
                    Dim form As main_form = Main()
                    Latest("2.0.0.1")
                    form.最新バージョンのチェックToolStripMenuItem.PerformClick()
                    Latest("2.0.0.0")
+                   form.最新バージョンのチェックToolStripMenuItem.PerformClick()
+                   Latest("1.10.0.0")
                    form.最新バージョンのチェックToolStripMenuItem.PerformClick()
                    Dim proxy As IWebProxy = WebRequest.DefaultWebProxy
                    WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:1")
@@ -41,12 +43,16 @@ Public Class VersionTests
                End Sub)
         Assert.Equal("シンプルなスケジュール帳（仮）の最新バージョンが公開されています。" & vbCrLf & vbCrLf & "Version: 2.0.0.0 → Version: 2.0.0.1" & vbCrLf & vbCrLf & "最新バージョンの取得をしますか？|いいえ|True", shown(0))
         Assert.Equal("最新のバージョンを使用しています。|OK|False", shown(1))
+        Assert.Equal(shown(1), shown(2))
         Assert.StartsWith("最新バージョンのチェック中にエラーが発生しました", UI.Messages(0))
         Assert.Equal(0, Count("select is_version_check from option_table where id = 1"))
     End Sub
 
     <Fact>
     Public Sub StartCheckShowsOnlyANewerVersionWhileItIsOn()
+        Latest("1.10.0.0")
+        UI.Run(Sub() Main().Close())
+        Assert.Empty(UI.Unexpected)
         Latest("2.0.0.1")
         Dim checked As Boolean
         UI.Answer(Sub(f)

@@ -34,24 +34,34 @@ Namespace OleDb
 
         Private ReadOnly connection As OleDbConnection
         Public Property CommandText As String
+        Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Friend Sub New(ByVal connection As OleDbConnection)
             Me.connection = connection
         End Sub
 
         Public Function ExecuteNonQuery() As Integer
-            Using command As SqliteCommand = Jet.ToSqlite(CommandText, connection)
+            Using command As SqliteCommand = Jet.ToSqlite(CommandText, connection, Parameters.values)
                 Return command.ExecuteNonQuery()
             End Using
         End Function
 
         Public Function ExecuteScalar() As Object
-            Using command As SqliteCommand = Jet.ToSqlite(CommandText, connection)
+            Using command As SqliteCommand = Jet.ToSqlite(CommandText, connection, Parameters.values)
                 Return command.ExecuteScalar()
             End Using
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+    End Class
+
+    ''' <summary>The values of a command's ? placeholders, in their order in the SQL.</summary>
+    Public Class OleDbParameterCollection
+        Friend ReadOnly values As New List(Of Object)
+
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            values.Add(value)
         End Sub
     End Class
 
@@ -61,7 +71,7 @@ Namespace OleDb
         Private ReadOnly adapter As SqliteDataAdapter
 
         Public Sub New(ByVal selectCommandText As String, ByVal connection As OleDbConnection)
-            adapter = New SqliteDataAdapter(Jet.ToSqlite(selectCommandText, connection))
+            adapter = New SqliteDataAdapter(Jet.ToSqlite(selectCommandText, connection, New List(Of Object)))
         End Sub
 
         Public Function Fill(ByVal dataSet As DataSet) As Integer
@@ -83,11 +93,12 @@ Namespace OleDb
 
         Private ReadOnly insert As New Regex("^\s*insert\s+into\s+\w+\s*\(([^)]*)\)\s*values\s*\((.*)\)\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         Private ReadOnly value As New Regex("'(?:[^']|'')*'|[^,'\s][^,]*")
-        Private ReadOnly token As New Regex("(\w+_day\s*=\s*)'((?:[^']|'')*)'|'(?:[^']|'')*'|#([^#]*)#|\bselect\s+top\s+(\d+)\b|\bnow\(\)|\b(?:true|yes|false|no|counter|string|bit)\b", RegexOptions.IgnoreCase)
+        Private ReadOnly token As New Regex("(\w+_day\s*=\s*)'((?:[^']|'')*)'|'(?:[^']|'')*'|#([^#]*)#|\bselect\s+top\s+(\d+)\b|\?|\bnow\(\)|\b(?:true|yes|false|no|counter|string|bit)\b", RegexOptions.IgnoreCase)
 
-        Function ToSqlite(ByVal sql As String, ByVal connection As OleDbConnection) As SqliteCommand
+        Function ToSqlite(ByVal sql As String, ByVal connection As OleDbConnection, ByVal parameterValues As List(Of Object)) As SqliteCommand
             Dim command As New SqliteCommand(connection.sqlite)
             Dim limit As String = ""
+            Dim given As Integer = 0
 
             ' A quoted value given to a *_day column is a date in the current culture.
             Dim m As Match = insert.Match(sql)
@@ -114,6 +125,10 @@ Namespace OleDb
                         Return "select"
                     End If
                     Select Case t.Value.ToLowerInvariant()
+                        Case "?"
+                            command.Parameters.AddWithValue("@p" & command.Parameters.Count, parameterValues(given))
+                            given += 1
+                            Return "@p" & (command.Parameters.Count - 1)
                         Case "now()" : Return "datetime('now','localtime')"
                         Case "true", "yes" : Return "1"
                         Case "false", "no" : Return "0"
