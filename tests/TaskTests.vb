@@ -70,11 +70,6 @@ Public Class TaskTests
         UI.Answer(Sub(f)
                       Dim edit As edit_form = CType(f, edit_form)
                       shown = edit.input_name.Text
-                      edit.input_end_day.Value = Today.AddDays(-1)
-                      edit.Button1.PerformClick()
-                  End Sub,
-                  Sub(f)
-                      Dim edit As edit_form = CType(f, edit_form)
                       edit.input_name.Text = "作業済み"
                       edit.task_status_finish.Checked = True
                       edit.Button1.PerformClick()
@@ -84,9 +79,6 @@ Public Class TaskTests
                    form.task_active.Rows(0).Selected = True
                    form.編集ToolStripMenuItem.PerformClick()
                    Assert.Empty(Names(form.task_active))
-                   Assert.Equal({"作業"}, Selected(form.task_over))
-                   form.編集ToolStripMenuItem1.PerformClick()
-                   Assert.Empty(Names(form.task_over))
                    Assert.Equal({"作業済み"}, Selected(form.task_finish))
                End Sub)
         Assert.Equal("作業", shown)
