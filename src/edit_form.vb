@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 Public Class edit_form
 
     ' 変更対象となるタスク行ID

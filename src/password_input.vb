@@ -1,5 +1,4 @@
 Imports System
-Imports System.Text.RegularExpressions
 
 Public Class password_input
     Dim sqlStr As String

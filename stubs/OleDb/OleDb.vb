@@ -126,9 +126,8 @@ Namespace OleDb
                     End If
                     Select Case t.Value.ToLowerInvariant()
                         Case "?"
-                            command.Parameters.AddWithValue("@p" & command.Parameters.Count, parameterValues(given))
                             given += 1
-                            Return "@p" & (command.Parameters.Count - 1)
+                            Return AddValue(command, parameterValues(given - 1))
                         Case "now()" : Return "datetime('now','localtime')"
                         Case "true", "yes" : Return "1"
                         Case "false", "no" : Return "0"
@@ -144,8 +143,12 @@ Namespace OleDb
         End Function
 
         Private Function AddDate(ByVal command As SqliteCommand, ByVal text As String) As String
-            Dim name As String = "@d" & command.Parameters.Count
-            command.Parameters.AddWithValue(name, Date.Parse(text.Replace("''", "'"), CultureInfo.CurrentCulture).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture))
+            Return AddValue(command, Date.Parse(text.Replace("''", "'"), CultureInfo.CurrentCulture).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture))
+        End Function
+
+        Private Function AddValue(ByVal command As SqliteCommand, ByVal value As Object) As String
+            Dim name As String = "@p" & command.Parameters.Count
+            command.Parameters.AddWithValue(name, value)
             Return name
         End Function
 
