@@ -36,7 +36,7 @@ Public Class main_form
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub main_form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
 
@@ -107,7 +107,7 @@ Public Class main_form
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, 新規タスク作成ToolStripMenuItem.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, 新規タスク作成ToolStripMenuItem.Click
 
         Try
             Dim inp_frm As New Input_form
@@ -216,7 +216,7 @@ Public Class main_form
     End Sub
 
     '完了済みグリッドの上をドラッグされているときに発生するイベント
-    Private Sub task_active_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles task_finish.DragOver
+    Private Sub task_finish_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles task_finish.DragOver
 
         ' Any drag over the finished grid is accepted as a move. Only this grid has AllowDrop set
         ' in the designer.
@@ -225,7 +225,7 @@ Public Class main_form
     End Sub
 
     '完了済みグリッドにドロップされたときに発生するイベント
-    Private Sub task_active_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles task_finish.DragDrop
+    Private Sub task_finish_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles task_finish.DragDrop
 
         ' The dragged data is not read. The source is taken from the selection: task_active wins
         ' if it has a row selected, otherwise task_over is used. Both grids have MultiSelect off,
@@ -285,7 +285,7 @@ Public Class main_form
 
     End Sub
 
-    Private Sub ContextMenuStrip1_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles task_active_context.Opening
+    Private Sub task_active_context_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles task_active_context.Opening
 
         'タスクが存在しないまたグリッドを選択していない場合、コンテキストメニューが表示されないようにする
         If (task_active.SelectedRows.Count = 0) Then
@@ -548,7 +548,7 @@ Public Class main_form
 
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles search_ch_cat.CheckedChanged
+    Private Sub search_ch_cat_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles search_ch_cat.CheckedChanged
 
         If (search_ch_cat.Checked) Then
             search_cat.Enabled = True

@@ -40,7 +40,7 @@ Public Class option_fom
         set_grid_design()
     End Sub
 
-    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles option_tree.AfterSelect
+    Private Sub option_tree_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles option_tree.AfterSelect
         If option_tree.SelectedNode.Text = "カテゴリ編集" Then
             GroupBox1.Visible = True
             GroupBox2.Visible = False
@@ -259,7 +259,7 @@ Public Class option_fom
         End If
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primary_bt.Click
+    Private Sub primary_bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primary_bt.Click
         '重要度グリッドの追加ボタン'
         If primary_name.Text = "" Then
             MsgBox("重要度名が空白です。")
@@ -340,7 +340,7 @@ Public Class option_fom
         End If
     End Sub
 
-    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         If none_pass.Checked = True Then
             '無しが選択されていた場合、パスワードを無しにする'
             sqlStr = "update option_table " & _
