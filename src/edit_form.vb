@@ -149,14 +149,10 @@ Public Class edit_form
         If task_is_active Then
 
             ' 状態が「未完」の時
-            Dim query As String = ""
-
             ' 終了日が現在日時より後であればタスク状態は「実行中」で更新
             If task_end_day >= DateTime.Now Then
                 dg_s.refresh_active_grid(main_form.task_active)
                 dg_s.refresh_over_grid(main_form.task_over)
-
-                query = "select max(task_id) from task_table "
 
                 ' イテレータで更新後の場所を検出、枠内に収まるなら選択する
                 For i = 0 To (main_form.task_active.Rows.Count - 1) Step 1
@@ -171,8 +167,6 @@ Public Class edit_form
             Else
                 dg_s.refresh_over_grid(main_form.task_over)
                 dg_s.refresh_active_grid(main_form.task_active)
-
-                query = "select max(task_id) from task_table "
 
                 ' イテレータで更新後の場所を検出、枠内に収まるなら選択する
                 For i = 0 To (main_form.task_over.Rows.Count - 1) Step 1

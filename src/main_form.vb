@@ -152,9 +152,6 @@ Public Class main_form
 
     Sub refresh_datagrid()
 
-        Dim sqlStr1 As String
-        sqlStr1 = Date.Today.Date & " 00:00:00"
-
         dg_s.refresh_active_grid(task_active)
         dg_s.refresh_over_grid(task_over)
         dg_s.refresh_finish_grid(task_finish)
@@ -194,7 +191,6 @@ Public Class main_form
             If (Me.dragBoxFromMouseDown <> Rectangle.Empty) And _
                (Not Me.dragBoxFromMouseDown.Contains(e.X, e.Y)) Then
                 ' コントロールをドラッグ アンド ドロップ操作で移動する
-                Dim dropEffect As DragDropEffects = _
                 task_active.DoDragDrop(task_active.Rows(Me.rowIndexFromMouseDown), DragDropEffects.Move)
             End If
         End If
@@ -208,7 +204,6 @@ Public Class main_form
             If (Me.dragBoxFromMouseDown <> Rectangle.Empty) And _
                (Not Me.dragBoxFromMouseDown.Contains(e.X, e.Y)) Then
                 ' コントロールをドラッグ アンド ドロップ操作で移動する
-                Dim dropEffect As DragDropEffects = _
                 task_over.DoDragDrop(task_over.Rows(Me.rowIndexFromMouseDown), DragDropEffects.Move)
             End If
         End If
@@ -575,7 +570,7 @@ Public Class main_form
 
         '検索ボタンを押した時の処理
 
-        Dim cat, str_start_day, str_end_day As String
+        Dim cat As String
         Dim dt_start, dt_end As Date
 
         Dim today_str As String
@@ -940,9 +935,6 @@ Public Class main_form
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
         '一定の間隔で現在進行中、期限切れグリッドを再読込する
-
-        Dim today_dt As String
-        today_dt = Date.Today.Date & " 00:00:00"
 
         dg_s.refresh_active_grid(task_active)
         dg_s.refresh_over_grid(task_over)

@@ -253,7 +253,6 @@ Public Class option_fom
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         '重要度追加のカラー選択ボタン'
         Dim colorDlg As New ColorDialog
-        Dim initialColor As Color = Color.Black
         If (colorDlg.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             primary_color.BackColor = colorDlg.Color
         End If
