@@ -124,7 +124,7 @@ Public Class Input_form
         If cd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             '背景色を選択した色に変更する 
             input_comment.BackColor = cd.Color
-            MsgBox(cd.Color.Name.ToString)
+            MsgBox(cd.Color.Name)
         End If
 
         ' リソースを解放する 

@@ -1131,7 +1131,7 @@ Public Class main_form
                 ' The request header carries the product version and the number of rows currently
                 ' in task_finish.
                 wc.Headers.Add("user-agent", "pelrolio-project:calrebex-05,private_schedule_" & _
-                               System.Windows.Forms.Application.ProductVersion.ToString & _
+                               System.Windows.Forms.Application.ProductVersion & _
                                ",task_count:" & task_finish.Rows.Count)
                 ' The file is saved under ./data/, relative to the working directory, and each
                 ' check replaces it.
@@ -1188,7 +1188,7 @@ Public Class main_form
 
             Dim wc As New System.Net.WebClient
             wc.Headers.Add("user-agent", "pelrolio-project:calrebex-05,private_schedule_" & _
-                           System.Windows.Forms.Application.ProductVersion.ToString & _
+                           System.Windows.Forms.Application.ProductVersion & _
                            ",task_count:" & task_finish.Rows.Count)
             wc.DownloadFile("http://www.pelrolio.example/download/elrovo_latest_version.txt", download_file & "elrovo_latest_version.txt")
             wc.Dispose()
@@ -1252,35 +1252,35 @@ Public Class main_form
         ' is being bound or reordered at startup.
         If (main_form_inited And (Me.task_active.Columns.Count = 7)) Then
 
-            current_col_0 = CInt(task_active.Columns(0).DisplayIndex)
-            current_col_1 = CInt(task_active.Columns(1).DisplayIndex)
-            current_col_2 = CInt(task_active.Columns(2).DisplayIndex)
-            current_col_3 = CInt(task_active.Columns(3).DisplayIndex)
-            current_col_4 = CInt(task_active.Columns(4).DisplayIndex)
-            current_col_5 = CInt(task_active.Columns(5).DisplayIndex)
+            current_col_0 = task_active.Columns(0).DisplayIndex
+            current_col_1 = task_active.Columns(1).DisplayIndex
+            current_col_2 = task_active.Columns(2).DisplayIndex
+            current_col_3 = task_active.Columns(3).DisplayIndex
+            current_col_4 = task_active.Columns(4).DisplayIndex
+            current_col_5 = task_active.Columns(5).DisplayIndex
 
-            task_over.Columns(0).DisplayIndex = CInt(current_col_0)
-            task_over.Columns(1).DisplayIndex = CInt(current_col_1)
-            task_over.Columns(2).DisplayIndex = CInt(current_col_2)
-            task_over.Columns(3).DisplayIndex = CInt(current_col_3)
-            task_over.Columns(4).DisplayIndex = CInt(current_col_4)
-            task_over.Columns(5).DisplayIndex = CInt(current_col_5)
+            task_over.Columns(0).DisplayIndex = current_col_0
+            task_over.Columns(1).DisplayIndex = current_col_1
+            task_over.Columns(2).DisplayIndex = current_col_2
+            task_over.Columns(3).DisplayIndex = current_col_3
+            task_over.Columns(4).DisplayIndex = current_col_4
+            task_over.Columns(5).DisplayIndex = current_col_5
 
-            task_finish.Columns(0).DisplayIndex = CInt(current_col_0)
-            task_finish.Columns(1).DisplayIndex = CInt(current_col_1)
-            task_finish.Columns(2).DisplayIndex = CInt(current_col_2)
-            task_finish.Columns(3).DisplayIndex = CInt(current_col_3)
-            task_finish.Columns(4).DisplayIndex = CInt(current_col_4)
-            task_finish.Columns(5).DisplayIndex = CInt(current_col_5)
+            task_finish.Columns(0).DisplayIndex = current_col_0
+            task_finish.Columns(1).DisplayIndex = current_col_1
+            task_finish.Columns(2).DisplayIndex = current_col_2
+            task_finish.Columns(3).DisplayIndex = current_col_3
+            task_finish.Columns(4).DisplayIndex = current_col_4
+            task_finish.Columns(5).DisplayIndex = current_col_5
 
             ' task_search has an eighth column, the hidden task_is_active, which is left where it
             ' is. Only columns 0 to 5 are mirrored.
-            task_search.Columns(0).DisplayIndex = CInt(current_col_0)
-            task_search.Columns(1).DisplayIndex = CInt(current_col_1)
-            task_search.Columns(2).DisplayIndex = CInt(current_col_2)
-            task_search.Columns(3).DisplayIndex = CInt(current_col_3)
-            task_search.Columns(4).DisplayIndex = CInt(current_col_4)
-            task_search.Columns(5).DisplayIndex = CInt(current_col_5)
+            task_search.Columns(0).DisplayIndex = current_col_0
+            task_search.Columns(1).DisplayIndex = current_col_1
+            task_search.Columns(2).DisplayIndex = current_col_2
+            task_search.Columns(3).DisplayIndex = current_col_3
+            task_search.Columns(4).DisplayIndex = current_col_4
+            task_search.Columns(5).DisplayIndex = current_col_5
 
         End If
 

@@ -12,7 +12,6 @@ Public Class set_combo
 
     Public Sub set_combo_box(ByVal sqlStr As String, ByVal targetCombo As ComboBox)
 
-        ds = New DataSet
         ds = dbObj.set_dataset(sqlStr)
         dsRecord = ds.Tables(0).Rows.Count
 
