@@ -61,28 +61,28 @@ Public Class Input_form
         If Date.Compare(task_end_day, Date.Now) >= 0 Then
             dg_s.refresh_active_grid(main_form.task_active)
             Dim sqlselectStr As String
-            Dim itr2 As Integer
+            Dim i As Integer
 
             sqlselectStr = "select max(task_id) from task_table "
             ' Column 6 holds the task id; the row matching max(task_id), the newest task, is
             ' selected and scrolled into view.
-            For itr2 = 0 To main_form.task_active.Rows.Count - 1
-                If Convert.ToInt32(main_form.task_active.Rows(itr2).Cells(6).Value) = dbObj.get_task_id(sqlselectStr) Then
-                    main_form.task_active.Rows(itr2).Selected = True
-                    main_form.task_active.FirstDisplayedScrollingRowIndex = itr2
+            For i = 0 To main_form.task_active.Rows.Count - 1
+                If Convert.ToInt32(main_form.task_active.Rows(i).Cells(6).Value) = dbObj.get_task_id(sqlselectStr) Then
+                    main_form.task_active.Rows(i).Selected = True
+                    main_form.task_active.FirstDisplayedScrollingRowIndex = i
                     Exit For
                 End If
             Next
         Else
             dg_s.refresh_over_grid(main_form.task_over)
             Dim sqlselectStr As String
-            Dim itr2 As Integer
+            Dim i As Integer
 
             sqlselectStr = "select max(task_id) from task_table "
-            For itr2 = 0 To main_form.task_over.Rows.Count - 1
-                If Convert.ToInt32(main_form.task_over.Rows(itr2).Cells(6).Value) = dbObj.get_task_id(sqlselectStr) Then
-                    main_form.task_over.Rows(itr2).Selected = True
-                    main_form.task_over.FirstDisplayedScrollingRowIndex = itr2
+            For i = 0 To main_form.task_over.Rows.Count - 1
+                If Convert.ToInt32(main_form.task_over.Rows(i).Cells(6).Value) = dbObj.get_task_id(sqlselectStr) Then
+                    main_form.task_over.Rows(i).Selected = True
+                    main_form.task_over.FirstDisplayedScrollingRowIndex = i
                     Exit For
                 End If
             Next

@@ -52,8 +52,8 @@ Public Class add_cat
 
     Private Sub cat_name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cat_name.KeyPress
 
-        ' Enter (character 13) runs the same steps as the create button.
-        If e.KeyChar = Chr(13) Then
+        ' Enter runs the same steps as the create button.
+        If e.KeyChar = ControlChars.Cr Then
 
             If cat_name.Text = "" Then
                 MsgBox("カテゴリ名が空白です。")

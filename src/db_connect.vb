@@ -40,7 +40,7 @@ Public Class db_connect
 
     End Sub
 
-    Function get_category_id1(ByVal sqlStr As String) As Integer
+    Function get_category_id(ByVal sqlStr As String) As Integer
         commandCn = cn.CreateCommand()
         commandCn.CommandText = sqlStr
 
@@ -50,7 +50,7 @@ Public Class db_connect
         Dim id As Integer = Convert.ToInt16(commandCn.ExecuteScalar)
         cn.Close()
         commandCn.Dispose()
-        get_category_id1 = id
+        get_category_id = id
     End Function
 
     '設定したSQLに沿う表（データセット）を返す （datagrid,combobox用）

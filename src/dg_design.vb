@@ -5,15 +5,15 @@ Public Class dg_design
     ''' Earlier rows keep the grid default.
     ''' </summary>
     Sub set_active_grid_color(ByVal target_grid As DataGridView)
-        Dim add As DateTime
+        Dim task_time As DateTime
 
         For i As Integer = 0 To target_grid.Rows.Count - 1
 
-            add = Convert.ToDateTime(target_grid.Rows(i).Cells(2).Value)
+            task_time = Convert.ToDateTime(target_grid.Rows(i).Cells(2).Value)
 
             ' The threshold is tomorrow 00:00:01, so a value at exactly midnight tomorrow stays
             ' uncoloured. The formatted text is parsed back using the current culture.
-            If add >= Convert.ToDateTime(Format(Date.Now.AddDays(1), "yyyy/MM/dd 00:00:01")) Then
+            If task_time >= Convert.ToDateTime(Format(Date.Now.AddDays(1), "yyyy/MM/dd 00:00:01")) Then
 
                 target_grid.Rows(i).DefaultCellStyle.BackColor = Color.WhiteSmoke
             End If

@@ -1120,7 +1120,7 @@ Public Class main_form
 
             Try
 
-                Dim download_file As String = System.IO.Path.GetFullPath("./data/")
+                Dim download_dir As String = System.IO.Path.GetFullPath("./data/")
 
                 ' 登録されているプロダクトバージョンを取得します
                 Dim product_ver As New Version(System.Windows.Forms.Application.ProductVersion)
@@ -1135,11 +1135,11 @@ Public Class main_form
                                ",task_count:" & task_finish.Rows.Count)
                 ' The file is saved under ./data/, relative to the working directory, and each
                 ' check replaces it.
-                wc.DownloadFile("http://www.pelrolio.example/download/elrovo_latest_version.txt", download_file & "elrovo_latest_version.txt")
+                wc.DownloadFile("http://www.pelrolio.example/download/elrovo_latest_version.txt", download_dir & "elrovo_latest_version.txt")
                 wc.Dispose()
 
                 Dim latest_ver_file As String
-                latest_ver_file = download_file & "elrovo_latest_version.txt"
+                latest_ver_file = download_dir & "elrovo_latest_version.txt"
 
                 ' The file is read as Shift_JIS, and only the first line is parsed.
                 Dim parser As New FileIO.TextFieldParser(latest_ver_file, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -1179,7 +1179,7 @@ Public Class main_form
 
         Try
 
-            Dim download_file As String = System.IO.Path.GetFullPath("./data/")
+            Dim download_dir As String = System.IO.Path.GetFullPath("./data/")
 
             ' 登録されているプロダクトバージョンを取得します
             Dim product_ver As New Version(System.Windows.Forms.Application.ProductVersion)
@@ -1190,11 +1190,11 @@ Public Class main_form
             wc.Headers.Add("user-agent", "pelrolio-project:calrebex-05,private_schedule_" & _
                            System.Windows.Forms.Application.ProductVersion & _
                            ",task_count:" & task_finish.Rows.Count)
-            wc.DownloadFile("http://www.pelrolio.example/download/elrovo_latest_version.txt", download_file & "elrovo_latest_version.txt")
+            wc.DownloadFile("http://www.pelrolio.example/download/elrovo_latest_version.txt", download_dir & "elrovo_latest_version.txt")
             wc.Dispose()
 
             Dim latest_ver_file As String
-            latest_ver_file = download_file & "elrovo_latest_version.txt"
+            latest_ver_file = download_dir & "elrovo_latest_version.txt"
 
             Dim parser As New FileIO.TextFieldParser(latest_ver_file, System.Text.Encoding.GetEncoding("Shift_JIS"))
             parser.TextFieldType = FileIO.FieldType.Delimited

@@ -156,18 +156,18 @@ Public Class option_fom
     End Sub
 
     Private Sub 削除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 削除ToolStripMenuItem.Click
-        Dim sqlStr1 As String
+        Dim del_sql As String
 
         Select Case MsgBox(history_grid.SelectedRows.Count & "件の入力履歴を削除します。よろしいですか？", MsgBoxStyle.OkCancel)
             Case MsgBoxResult.Ok
                 'OKが押された時の処理'
                 If option_tree.SelectedNode.Text = "備考欄入力履歴" Then
-                    sqlStr1 = "delete from comment_history_table where comment_id = "
+                    del_sql = "delete from comment_history_table where comment_id = "
                 Else
-                    sqlStr1 = "delete from task_history_table where task_id = "
+                    del_sql = "delete from task_history_table where task_id = "
                 End If
                 For H = 0 To history_grid.SelectedRows.Count - 1
-                    sqlStr = sqlStr1 & _
+                    sqlStr = del_sql & _
                                 history_grid.SelectedRows(H).Cells(2).Value.ToString
 
                     dbObj.execSql(sqlStr)

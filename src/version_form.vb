@@ -14,8 +14,8 @@ Public Class version_form
 
     Private Sub version_form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim _v As New Version(Application.ProductVersion)
-        lb_version.Text = lb_version.Text & _v.ToString
+        Dim product_ver As New Version(Application.ProductVersion)
+        lb_version.Text = lb_version.Text & product_ver.ToString
 
     End Sub
 
