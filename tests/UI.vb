@@ -136,9 +136,9 @@ Public MustInherit Class ProgramTest
         Return form
     End Function
 
-    ''' <summary>Adds a task as Input_form writes one: dates quoted in the current culture.</summary>
+    ''' <summary>Adds a task as Input_form writes one: text as parameters, dates quoted in the current culture.</summary>
     Protected Sub AddTask(ByVal name As String, ByVal start_day As Date, ByVal end_day As Date, Optional ByVal active As Boolean = True, Optional ByVal category As String = "未分類", Optional ByVal comment As String = "")
-        db.execSql("insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values('" & name & "','" & category & "','標準','" & start_day & "','" & end_day & "','" & comment & "'," & active & ")")
+        db.execSql("insert into task_table(task_name,task_cat,task_primary,task_start_day,task_end_day,task_comment,task_is_active)values(?,?,'標準','" & start_day & "','" & end_day & "',?," & active & ")", name, category, comment)
     End Sub
 
     Protected Shared Function Names(ByVal grid As DataGridView) As String()
